@@ -46,13 +46,13 @@ Namespace ASP
         End Sub
 
         Private Sub __RenderContent1(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
-            Me.WriteUTF8ResourceString(__w, 0, 5049, True)
+            Me.WriteUTF8ResourceString(__w, 0, 920, True)
             __w.Write(Date.Today.ToString("dd MMM yyyy"))
             __w.Write("');" & vbCrLf & vbCrLf & "            $('#txtSelectedDate').val('")
             __w.Write(Date.Today.ToString("dd/MM/yyyy"))
-            Me.WriteUTF8ResourceString(__w, 5049, 11834, True)
+            Me.WriteUTF8ResourceString(__w, 920, 1222, True)
             __w.Write(Session("StoreCounter"))
-            Me.WriteUTF8ResourceString(__w, 16883, 18028, True)
+            Me.WriteUTF8ResourceString(__w, 2142, 330, True)
         End Sub
 
         <DebuggerNonUserCode()>
@@ -196,7 +196,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control4(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(34911, 1806, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(2472, 960, True))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -414,19 +414,19 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
             Dim showButton As HtmlInputButton = Me.__BuildControlbtnShow()
             parser.AddParsedSubObject(showButton)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(36717, 653, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3432, 122, True))
             Dim quotationId As HtmlInputText = Me.__BuildControltxtQutationId()
             parser.AddParsedSubObject(quotationId)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                                <td>Item wise search" & vbCrLf & "                            "))
             Dim itemSearch As HtmlInputText = Me.__BuildControltxtItemSearch()
             parser.AddParsedSubObject(itemSearch)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(37370, 1312, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3554, 114, True))
             Dim itemCode As HtmlInputHidden = Me.__BuildControlhdnItemcode()
             parser.AddParsedSubObject(itemCode)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(38682, 279, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3668, 64, True))
             Dim reportDiv As HtmlGenericControl = Me.__BuildControldivRpt()
             parser.AddParsedSubObject(reportDiv)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(38961, 1022, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3732, 124, True))
             Dim canceledDiv As HtmlGenericControl = Me.__BuildControlDivCanceled()
             parser.AddParsedSubObject(canceledDiv)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <div class='SummaryNote Canceled'>" & vbCrLf & "                        Cancelled Quotations" & vbCrLf & "                    </div>" & vbCrLf & "                    "))
@@ -444,10 +444,10 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <div class='SummaryNote Total'>" & vbCrLf & "                        <b class='DocName'>Total Quotations</b>" & vbCrLf & "                    </div>" & vbCrLf & "                    "))
             Dim totalRadio As RadioButton = Me.__BuildControlradTotal()
             parser.AddParsedSubObject(totalRadio)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(39983, 340, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3856, 156, True))
             Dim expiredLegend As HtmlGenericControl = Me.__BuildControlSpnVip()
             parser.AddParsedSubObject(expiredLegend)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(40323, 262, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4012, 94, True))
             Dim cancelledLegend As HtmlGenericControl = Me.__BuildControlSpan3()
             parser.AddParsedSubObject(cancelledLegend)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                <div style=""float:right; margin-right: 20px;"">" & vbCrLf & "                    <span class=""FLR"">" & vbCrLf & "                "))
@@ -469,7 +469,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControlContent2(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(40585, 1074, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4106, 34, True))
             Dim progress As UpdateProgress = Me.__BuildControlUpdateProgress1()
             parser.AddParsedSubObject(progress)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
