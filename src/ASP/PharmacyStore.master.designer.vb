@@ -31,7 +31,7 @@ Namespace ASP
             Dim __ctrl As New HtmlHead("head")
             __ctrl.ID = "Head1"
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <script src=""../node_modules/jquery/dist/jquery.min.js""></script>" & vbCrLf & "    "))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <meta charset=""utf-8"" />" & vbCrLf & "    <script src=""../node_modules/jquery/dist/jquery.min.js""></script>" & vbCrLf & "    "))
             Me.Masterhead = Me.__BuildControlPlaceHolder("Masterhead")
             parser.AddParsedSubObject(Me.Masterhead)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf))
