@@ -8,7 +8,6 @@ ROOT=$(pwd)
 PORT=${PORT:-8080}            # the site's address: http://127.0.0.1:$PORT/
 FASTCGI_PORT=$((PORT + 1))
 RUN=/tmp/pharmacystore-$PORT
-export MONO_IOMAP=all
 
 if ! command -v mono >/dev/null || ! command -v fastcgi-mono-server4 >/dev/null || ! command -v nginx >/dev/null ||
    ! command -v pg_ctlcluster >/dev/null || ! command -v x86_64-w64-mingw32-windres >/dev/null; then
@@ -44,6 +43,7 @@ http {
     server {
         listen 127.0.0.1:$PORT;
         root $ROOT/src;
+        location /App_Data/ { return 404; }
         location / {
             include /etc/nginx/fastcgi_params;
             fastcgi_param PATH_INFO "";
@@ -57,7 +57,7 @@ nohup fastcgi-mono-server4 /applications=/:$ROOT/src/ /socket=tcp:127.0.0.1:$FAS
 echo $! > $RUN/mono.pid
 nginx -c $RUN/nginx.conf
 for _ in $(seq 60); do
-    curl -s -o /dev/null http://127.0.0.1:$PORT/Login.aspx && break
+    curl -sf -o /dev/null http://127.0.0.1:$PORT/Login.aspx && break
     sleep 1
 done
 echo "Sign-in stand-in: http://127.0.0.1:$PORT/Login.aspx"

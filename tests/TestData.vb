@@ -52,7 +52,7 @@ End Module
 Public Class ListBrowser
     Public Const Prefix As String = "ctl00$DoctorContentPlaceHolder$"
     Private ReadOnly _client As New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer()}) With {
-        .BaseAddress = New Uri(If(Environment.GetEnvironmentVariable("SITE_URL"), "http://127.0.0.1:8080/"))}
+        .BaseAddress = New Uri(Environment.GetEnvironmentVariable("SITE_URL"))}
     Private ReadOnly _fields As New Dictionary(Of String, String)
     Public Property Html As String
     Public Property LastUrl As Uri
