@@ -15,7 +15,7 @@ Namespace CoreUtil
         ''' </summary>
         Public Sub CheckSession()
             Dim context As HttpContext = HttpContext.Current
-            If context.Session Is Nothing OrElse context.Session("UserCode") Is Nothing Then
+            If context.Session("UserCode") Is Nothing Then
                 context.Response.Redirect("~/Login.aspx", True)
             End If
         End Sub
