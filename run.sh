@@ -17,8 +17,12 @@ if ! command -v mono >/dev/null || ! command -v fastcgi-mono-server4 >/dev/null 
 fi
 
 # PostgreSQL, with the role, the database and the schema.
-cluster=$(pg_lsclusters -h | head -1 | awk '{print $1" "$2}')
-pg_ctlcluster $cluster start 2>/dev/null || true
+read -r version cluster port _ _ datadir _ < <(pg_lsclusters -h | head -1)
+if ! pg_isready -q -p $port; then
+    # A server that was killed leaves its lock files behind, and its pid may belong to another process now.
+    rm -f $datadir/postmaster.pid /var/run/postgresql/.s.PGSQL.$port.lock
+    pg_ctlcluster $version $cluster start
+fi
 as_postgres() { (cd /tmp && su postgres -c "$1"); }
 if [ -z "$(as_postgres "psql -tAc \"SELECT 1 FROM pg_database WHERE datname = 'pharmacy'\"")" ]; then
     as_postgres "psql -c \"CREATE ROLE pharmacy LOGIN PASSWORD 'pharmacy'\" -c 'CREATE DATABASE pharmacy OWNER pharmacy'"
@@ -30,8 +34,8 @@ dotnet build src/App.vbproj -nologo -v q
 
 # The host: nginx passes every request to fastcgi-mono-server4, which serves src/.
 mkdir -p $RUN
-[ -f $RUN/nginx.pid ] && kill "$(cat $RUN/nginx.pid)" 2>/dev/null || true
-[ -f $RUN/mono.pid ] && kill "$(cat $RUN/mono.pid)" 2>/dev/null || true
+pkill -F $RUN/nginx.pid -x nginx 2>/dev/null || true
+pkill -F $RUN/mono.pid -f fastcgi-mono-server4 2>/dev/null || true
 cat > $RUN/nginx.conf <<CONF
 pid $RUN/nginx.pid;
 error_log $RUN/error.log;
