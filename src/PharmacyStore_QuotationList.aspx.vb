@@ -21,7 +21,7 @@ Partial Public Class PharmacyStore_QuotationList
         If Not Page.IsPostBack Then
             txtToDate.Value = Date.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
             ' Both fields start at today's date, so the first load lists only today's quotations.
-            txtFrmDate.Value = Date.Now.AddMonths(-0).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
+            txtFrmDate.Value = Date.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
 
             LoadRights()
             FillRepeater()
@@ -30,9 +30,9 @@ Partial Public Class PharmacyStore_QuotationList
 
 
     Private Sub LoadRights()
-        Dim objBLL As New MenuBLL
+        Dim objMenuBLL As New MenuBLL
         Dim _dtblRights As New DataTable
-        _dtblRights = objBLL.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "PS", "S", "")
+        _dtblRights = objMenuBLL.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "PS", "S", "")
         ' The rights table is kept in ViewState so CheckRight can read it while rows are bound on
         ' later postbacks without querying again.
         ViewState("Rights") = _dtblRights
@@ -59,7 +59,7 @@ Partial Public Class PharmacyStore_QuotationList
                 Case "AC"
                     ' Confirm is shown only when data is null and the row is not canceled, closed
                     ' or expired.
-                    If (CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_CONFIRM_PO'").Count > 0) Then
+                    If (_dtblRights.Select("CMENU_UNIQUEID='ALLOW_CONFIRM_PO'").Count > 0) Then
                         If IsDBNull(data) Then
                             If Cancel = "Y" Then
                                 Right = "style='float: left; z-index:10;display:none;'"
@@ -81,7 +81,7 @@ Partial Public Class PharmacyStore_QuotationList
                 Case "PC"
                     ' Delete needs the delete right and a row that is not canceled, closed or
                     ' expired. The data value is not checked here.
-                    If (CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_DELETE_PO'").Count > 0) Then
+                    If (_dtblRights.Select("CMENU_UNIQUEID='ALLOW_DELETE_PO'").Count > 0) Then
                         If Cancel = "Y" Then
                             Right = "style='float: left; z-index: 10;display:none;'"
                         ElseIf Close = "Y" Then
@@ -98,7 +98,7 @@ Partial Public Class PharmacyStore_QuotationList
                         Right = "style='float: left; z-index: 10;display:none;'"
                     End If
                 Case "AV"
-                    If (CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_VIEW_CONFIRMED_PO'").Count > 0) Then
+                    If (_dtblRights.Select("CMENU_UNIQUEID='ALLOW_VIEW_CONFIRMED_PO'").Count > 0) Then
                         ' View is shown only when data is not null and the row is neither canceled
                         ' nor closed.
                         If IsDBNull(data) Then
@@ -114,7 +114,7 @@ Partial Public Class PharmacyStore_QuotationList
                         Right = "style='float: left; z-index: 10;display:none'"
                     End If
                 Case "AE"
-                    If (CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_EDIT_PO'").Count > 0) Then
+                    If (_dtblRights.Select("CMENU_UNIQUEID='ALLOW_EDIT_PO'").Count > 0) Then
                         ' Edit is shown only when data is null and amend only when it is not, so a
                         ' row never shows both.
                         If IsDBNull(data) Then
@@ -129,7 +129,7 @@ Partial Public Class PharmacyStore_QuotationList
                     End If
                 Case "AA"
 
-                    If (CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_AMEND_PO'").Count > 0) Then
+                    If (_dtblRights.Select("CMENU_UNIQUEID='ALLOW_AMEND_PO'").Count > 0) Then
                         If IsDBNull(data) Then
                             Right = "style='padding: 0px;margin-top: 1px;margin-bottom: 1px; margin-right: 6px;display:none;'"
 
@@ -216,8 +216,8 @@ Partial Public Class PharmacyStore_QuotationList
 
             ' The counts come from the whole unfiltered table, so they stay the same whichever
             ' filter is chosen.
-            DivCanceled.InnerText = CType(_Dtbl.Select("QUC_CANCEL='Y'"), DataRow()).Count
-            DivExpired.InnerText = CType(_Dtbl.Select("Expiry='Y'"), DataRow()).Count
+            DivCanceled.InnerText = _Dtbl.Select("QUC_CANCEL='Y'").Count
+            DivExpired.InnerText = _Dtbl.Select("Expiry='Y'").Count
             divtotal.InnerText = _Dtbl.Rows.Count
 
         Catch ex As Exception
@@ -247,7 +247,6 @@ Partial Public Class PharmacyStore_QuotationList
         If IsDBNull(Data) Then
             Return ""
         End If
-        Dim objGenFn As New GenFunction
-        Return objGenFn.GetDateString(Data, "dd/MM/yyyy")
+        Return _genFn.GetDateString(Data, "dd/MM/yyyy")
     End Function
 End Class
