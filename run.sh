@@ -36,6 +36,8 @@ dotnet build src/App.vbproj -nologo -v q
 mkdir -p $RUN
 pkill -F $RUN/nginx.pid -x nginx 2>/dev/null || true
 pkill -F $RUN/mono.pid -f fastcgi-mono-server4 2>/dev/null || true
+pidwait -F $RUN/nginx.pid -x nginx 2>/dev/null || true
+pidwait -F $RUN/mono.pid -f fastcgi-mono-server4 2>/dev/null || true
 cat > $RUN/nginx.conf <<CONF
 pid $RUN/nginx.pid;
 error_log $RUN/error.log;
